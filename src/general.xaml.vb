@@ -12,8 +12,9 @@ Public Class General
     Public Sub DeleteFromWinStartup()
         Try
 
-            Dim software = Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
-            software.DeleteValue("PersianDate", False)
+            Using software = Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+                software.DeleteValue("PersianDate", False)
+            End Using
         Catch ex As Exception
             MessageBox.Show("Unable to Delete from Windows Startup. Requires Administrator Access!")
         End Try
@@ -25,8 +26,9 @@ Public Class General
         Try
             ' The value name must match the one DeleteFromWinStartup removes, and the path names
             ' the executable in this program's folder.
-            Dim software = Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
-            software.SetValue("PersianDate", System.Windows.Forms.Application.StartupPath & "\Persian Date.exe")
+            Using software = Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+                software.SetValue("PersianDate", System.Windows.Forms.Application.StartupPath & "\Persian Date.exe")
+            End Using
         Catch ex As Exception
             MessageBox.Show("Unable to Add to Windows Startup. Requires Administrator Access!")
         End Try
